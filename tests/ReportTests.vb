@@ -24,10 +24,10 @@ Public Class ReportTests
         Return Application.OpenForms.OfType(Of frmReport)().Single()
     End Function
 
-    Private Shared Sub WithReport(dsp As dspAnalysis, check As Action(Of frmReport, Viewer, ChartFX.WinForms.Chart))
+    Private Shared Sub WithReport(dsp As dspAnalysis, check As Action(Of Viewer, ChartFX.WinForms.Chart))
         Dim form = ShowReport(dsp)
         Try
-            check(form, CType(form.Controls("Viewer1"), Viewer), CType(form.Controls("Chart1"), ChartFX.WinForms.Chart))
+            check(CType(form.Controls("Viewer1"), Viewer), CType(form.Controls("Chart1"), ChartFX.WinForms.Chart))
         Finally
             form.Close()
         End Try
@@ -35,7 +35,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub SummaryShowsItsPageWithTheSaveButtonFirstAndTooltips()
-        WithReport(Analysis(), Sub(form, viewer, chart)
+        WithReport(Analysis(), Sub(viewer, chart)
                                    Assert.Single(viewer.Document.Pages)
                                    Assert.Equal("CAPITAL_GROWTH_LINE", chart.GraphPane.Title.Text)
                                    Dim buttons = viewer.Toolbar.ToolStrip.Items
@@ -49,7 +49,7 @@ Public Class ReportTests
     <Fact>
     Public Sub StartAndEndInOneMonthTakeTheVamiChart()
         WithReport(Analysis(Sub(ds) SetValue(ds, "ReportEndDate", "2022-01-31")),
-                   Sub(form, viewer, chart)
+                   Sub(viewer, chart)
                        Assert.Equal("COMBINED_CHART_VAMI_AND_WEEKLY_DRAWDOWN", chart.GraphPane.Title.Text)
                        Assert.Single(viewer.Document.Pages)
                    End Sub)
@@ -58,7 +58,7 @@ Public Class ReportTests
     <Fact>
     Public Sub SaveButtonWritesTheShownReportAsPdf()
         Dim file = IO.Path.GetTempFileName() & ".pdf"
-        WithReport(Analysis(), Sub(form, viewer, chart)
+        WithReport(Analysis(), Sub(viewer, chart)
                                    Dim answer As New Timer With {.Interval = 1000}
                                    AddHandler answer.Tick, Sub()
                                                                answer.Stop()
