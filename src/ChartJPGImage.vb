@@ -14,15 +14,16 @@ Public Class ChartJPGImage
         Try
             'Instantiate Bitmap Image Object And Get The File 
             'Found At The Path Passed As An Argruement 
-            Dim bmp As Bitmap = New Bitmap(BMPFullPath)
-            'Create New Output String
-            Dim newStr As String = Path.GetDirectoryName(BMPFullPath)
-            newStr = Path.Combine(newStr, Path.GetFileNameWithoutExtension(BMPFullPath))
-            ' The extension is the format's name, so "C:\x\c.bmp" with ImageFormat.Png becomes
-            ' "C:\x\c.Png".
-            newStr = newStr & "." & imgFormat.ToString
-            'Save The File In New Format
-            bmp.Save(newStr, imgFormat)
+            Using bmp As Bitmap = New Bitmap(BMPFullPath)
+                'Create New Output String
+                Dim newStr As String = Path.GetDirectoryName(BMPFullPath)
+                newStr = Path.Combine(newStr, Path.GetFileNameWithoutExtension(BMPFullPath))
+                ' The extension is the format's name, so "C:\x\c.bmp" with ImageFormat.Png becomes
+                ' "C:\x\c.Png".
+                newStr = newStr & "." & imgFormat.ToString
+                'Save The File In New Format
+                bmp.Save(newStr, imgFormat)
+            End Using
             retVal = True
         Catch
             'Exception Conveting The File 
@@ -37,9 +38,10 @@ Public Class ChartJPGImage
         Try
 			SaveChartFile(ChartFX1, sFileNameTmp)
 			' Bitmap aus Datei erstellen
-			Dim bmp As Bitmap = New Bitmap(sFileNameTmp)
-			' JPG speichern
-			bmp.Save(sFileName, ImageFormat.Jpeg)
+			Using bmp As Bitmap = New Bitmap(sFileNameTmp)
+				' JPG speichern
+				bmp.Save(sFileName, ImageFormat.Jpeg)
+			End Using
 			Return sFileName
 		Catch Ex As Exception
 			Throw Ex

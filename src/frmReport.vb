@@ -179,10 +179,11 @@ Public Class frmReport
             ' Chart1 is one shared control, so margins, fonts and palette set here stay in place
             ' for the next call.
             Dim cb As New ChartBuilder(Chart1, dspA)
-            ' A failed DrawChart is ignored, and the image is taken from whatever Chart1 holds.
+            ' A failed DrawChart goes on to the message box below, so no other chart is taken.
             Try
                 cb.DrawChart(ichartid)
             Catch ex As Exception
+                Throw
             End Try
 
             If Not showChartTitle = True Then
@@ -195,11 +196,10 @@ Public Class frmReport
             Chart1.PlotAreaMargin.Left = 15
             'chart settings
             Chart1.Palette = "Schemes.Professional"
-            ' Operators apply left to right, so this is height - Top + Bottom. The margin must be
-            ' set before this point because the next line subtracts the left margin: width 393
-            ' with Left 15 and Right 0 gives 378.
-            Chart1.Height = height - Chart1.PlotAreaMargin.Top + Chart1.PlotAreaMargin.Bottom
-            Chart1.Width = width - Chart1.PlotAreaMargin.Left + Chart1.PlotAreaMargin.Right
+            ' The margins are taken from the asked size, so they must be set before this point:
+            ' width 393 with Left 15 and Right 0 gives 378.
+            Chart1.Height = height - (Chart1.PlotAreaMargin.Top + Chart1.PlotAreaMargin.Bottom)
+            Chart1.Width = width - (Chart1.PlotAreaMargin.Left + Chart1.PlotAreaMargin.Right)
 
             Chart1.AxisX.Font = New System.Drawing.Font("Arial", 6, System.Drawing.FontStyle.Bold)
             Chart1.AxisX.LabelAngle = 0

@@ -18,6 +18,25 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub ChartThatCannotBeDrawnShowsTheErrorAndGivesNoImage()
+        Using form As New frmReport(Analysis(Sub(ds) ds.Tables("Value").Select("Name = 'InitialCapital'")(0).Delete()), CultureInfo.InvariantCulture, CultureInfo.InvariantCulture)
+            Dim shown As String = Nothing
+            Dim answer As New Timer With {.Interval = 500}
+            AddHandler answer.Tick, Sub()
+                                        answer.Stop()
+                                        Dim box = Application.OpenForms(Application.OpenForms.Count - 1)
+                                        shown = box.Text
+                                        box.Close()
+                                    End Sub
+            answer.Start()
+            Dim image = form.getReportChartImage(pmChart.pexChartType.CAPITAL_GROWTH_LINE, 262, 393)
+            answer.Stop()
+            Assert.Null(image)
+            Assert.Equal("Error Creating Chart", shown)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ConvertBMPWritesTheOtherFormatBesideItOrAnswersFalse()
         Dim file = IO.Path.GetTempFileName()
         Dim converter As New ChartJPGImage(CObj(Nothing), file)
