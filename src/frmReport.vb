@@ -21,51 +21,51 @@ Public Class frmReport
     Dim rptCultureInfo As System.Globalization.CultureInfo
     Dim uiCultureInfo As System.Globalization.CultureInfo
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Dim btns1 As ToolStrip = Viewer1.Toolbar.ToolStrip
+    Private Sub frmReport_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Dim toolbar As ToolStrip = Viewer1.Toolbar.ToolStrip
         Dim i As Integer
-        Dim str1 As String
-        For i = 0 To btns1.Items.Count - 1
+        Dim itemName As String
+        For i = 0 To toolbar.Items.Count - 1
             ' A failure on one item does not stop the loop over the remaining items.
             Try
-                str1 = btns1.Items.Item(i).Name
-                Select Case str1
+                itemName = toolbar.Items.Item(i).Name
+                Select Case itemName
                     Case "tsbToogleSidebar"
-                    Case "tsbPrint" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_PRINT
-                    Case "tsbGalleyMode" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_GALLEY_MODE
-                    Case "tsbCopy" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_COPY
-                    Case "tsbFind" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_FIND
-                    Case "tsbZoomOut" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_ZOOM_OUT
-                    Case "tsbZoomIn" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_ZOOM_IN
-                    Case "tsbFitWidth" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_FIT_WIDTH
-                    Case "tsbFitPage" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_FIT_PAGE
-                    Case "tsbSinglePage" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_SINGLE_PAGE_VIEW
-                    Case "tsbContinuousMode" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_CONTINUOUS_VIEW
-                    Case "tsbFirstPage" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_FIRST_PAGE
-                    Case "tsbPrevPage" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_PREVIOUS_PAGE
-                    Case "tstbCurrent" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_CURRENT_PAGE
-                    Case "tsbNextPage" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_NEXT_PAGE
-                    Case "tsbLastPage" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_LAST_PAGE
-                    Case "tsbHistoryBack" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_BACKWARD
-                    Case "tsbHistoryForward" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_FORWARD
-                    Case "tsbBackToParent" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_BACK_TO_PARENT_REPORT
-                    Case "tsbRefresh" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_REFRESH
-                    Case "cancelButton" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_CANCEL
-                    Case "tsbPanMode" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_PAN_MODE
-                    Case "tsbCopySelect" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_SELECTION_MODE
-                    Case "tsbSnapshot" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_SNAPSHOT_MODE
-                    Case "tsbTouchMode" : btns1.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_TOUCH_MODE
+                    Case "tsbPrint" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_PRINT
+                    Case "tsbGalleyMode" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_GALLEY_MODE
+                    Case "tsbCopy" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_COPY
+                    Case "tsbFind" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_FIND
+                    Case "tsbZoomOut" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_ZOOM_OUT
+                    Case "tsbZoomIn" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_ZOOM_IN
+                    Case "tsbFitWidth" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_FIT_WIDTH
+                    Case "tsbFitPage" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_FIT_PAGE
+                    Case "tsbSinglePage" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_SINGLE_PAGE_VIEW
+                    Case "tsbContinuousMode" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_CONTINUOUS_VIEW
+                    Case "tsbFirstPage" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_FIRST_PAGE
+                    Case "tsbPrevPage" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_PREVIOUS_PAGE
+                    Case "tstbCurrent" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_CURRENT_PAGE
+                    Case "tsbNextPage" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_NEXT_PAGE
+                    Case "tsbLastPage" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_LAST_PAGE
+                    Case "tsbHistoryBack" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_BACKWARD
+                    Case "tsbHistoryForward" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_FORWARD
+                    Case "tsbBackToParent" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_BACK_TO_PARENT_REPORT
+                    Case "tsbRefresh" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_REFRESH
+                    Case "cancelButton" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_CANCEL
+                    Case "tsbPanMode" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_PAN_MODE
+                    Case "tsbCopySelect" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_SELECTION_MODE
+                    Case "tsbSnapshot" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_SNAPSHOT_MODE
+                    Case "tsbTouchMode" : toolbar.Items.Item(i).ToolTipText = My.Resources.TOOLTIP_TOUCH_MODE
                 End Select
 
 
             Catch ex As Exception
             End Try
-            System.Console.WriteLine(btns1.Items(i).Name)
+            System.Console.WriteLine(toolbar.Items(i).Name)
         Next
 
         ' Removes whatever item sits first. The save button is then inserted at index 0 in its
         ' place. This runs after the loop so the loop visits every original item.
-        btns1.Items.RemoveAt(0)
+        toolbar.Items.RemoveAt(0)
         tsbSave.DisplayStyle = ToolStripItemDisplayStyle.Image
         ' With an image-only display style the text is not drawn. The ampersand marks S as the
         ' mnemonic.
@@ -74,7 +74,7 @@ Public Class frmReport
         tsbSave.Image = imgList.Images(0)
         tsbSave.Enabled = True
         AddHandler tsbSave.Click, AddressOf SaveButtonClick
-        btns1.Items.Insert(0, tsbSave)
+        toolbar.Items.Insert(0, tsbSave)
         Viewer1.ReportViewer.SplitView = False
     End Sub
 
@@ -180,18 +180,11 @@ Public Class frmReport
             ' for the next call.
             Dim cb As New ChartBuilder(Chart1, dspA)
             ' A failed DrawChart goes on to the message box below, so no other chart is taken.
-            Try
-                cb.DrawChart(ichartid)
-            Catch ex As Exception
-                Throw
-            End Try
+            cb.DrawChart(ichartid)
 
             If Not showChartTitle = True Then
                 Chart1.Titles.Clear()
             End If
-
-            Dim height1 As Integer = Chart1.Height
-            Dim width1 As Integer = Chart1.Width
 
             Chart1.PlotAreaMargin.Left = 15
             'chart settings
