@@ -43,7 +43,7 @@ Public Class ReportSource
     ''' Only getStatTable fills this, always with a single row. Any column it cannot compute is left
     ''' DBNull.
     ''' </summary>
-    Public Function createtStatTable() As DataTable
+    Public Function createStatTable() As DataTable
         Dim table As New DataTable With {
             .TableName = "Stat"
         }
@@ -88,7 +88,7 @@ Public Class ReportSource
     End Function
 
     Public Function getStatTable() As DataTable
-        Dim table As DataTable = createtStatTable()
+        Dim table As DataTable = createStatTable()
         Dim row = table.NewRow
         Dim iniCapt As Double = 0, totRet As Double
         Dim trade As List(Of pmStruct.pmData.TradeResultRecord)
@@ -185,9 +185,9 @@ Public Class ReportSource
             row("NumTrades") = trade(0).NumTrades
             row("AvgTrade") = trade(0).AverageTrade
             Try
-                Dim lDouble As Double = calculateNumUnitTraded()
+                Dim unitsTraded As Double = calculateNumUnitTraded()
                 ' A zero total or a failed count leaves TotUnitTraded as DBNull.
-                If lDouble <> 0 Then row("TotUnitTraded") = lDouble
+                If unitsTraded <> 0 Then row("TotUnitTraded") = unitsTraded
             Catch ex As Exception
 
             End Try

@@ -59,7 +59,6 @@ Public Class pdfPerformanceSummary
     End Sub
 
     Public Overrides Sub buildReport(dsp As Object, ByRef rptCI As CultureInfo, ByRef uiCI As CultureInfo)
-        Dim theDSP = DirectCast(dsp, dspAnalysis)
         Dim reportForm As frmReport
         reportForm = New frmReport(DirectCast(dsp, dspAnalysis), rptCI, uiCI)
         Try
